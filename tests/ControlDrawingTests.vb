@@ -26,10 +26,14 @@ Public Class ControlDrawingTests
                 Assert.Equal(Color.White.ToArgb, shot.GetPixel(24, 44).ToArgb)
                 Assert.Equal(Color.White.ToArgb, shot.GetPixel(125, 105).ToArgb)
             End Using
-            box.Image = Filled(300, 160, Color.Red)
+            ' A 300x300 picture, red in its top-left quarter and blue elsewhere, is shrunk to the box.
+            box.Image = Filled(300, 300, Color.Blue)
+            Using g As Graphics = Graphics.FromImage(box.Image)
+                g.FillRectangle(Brushes.Red, 0, 0, 150, 150)
+            End Using
             Using shot As Bitmap = Draw(box)
                 Assert.Equal(Color.Red.ToArgb, shot.GetPixel(3, 3).ToArgb)
-                Assert.Equal(Color.Red.ToArgb, shot.GetPixel(146, 146).ToArgb)
+                Assert.Equal(Color.Blue.ToArgb, shot.GetPixel(146, 146).ToArgb)
             End Using
         End Using
     End Sub
