@@ -19,7 +19,9 @@ Public Class MyListPictureBox
     'PictureBoxの背景色によらず透明にする（親コントロールの背景を変えればそれが透ける）
     '
     Protected Overrides Sub OnPaint(ByVal e As System.Windows.Forms.PaintEventArgs)
-        e.Graphics.FillRectangle(New SolidBrush(Me.BackColor),new Rectangle(0,0,Me.Width,Me.Height))
+        Using br As New SolidBrush(Me.BackColor)
+            e.Graphics.FillRectangle(br,new Rectangle(0,0,Me.Width,Me.Height))
+        End Using
         If Not Image Is Nothing Then
             Dim rect As Rectangle
             Dim x1,y1 As Integer

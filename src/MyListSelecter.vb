@@ -51,6 +51,7 @@ Public Class MyListSelecter
             ' at the right or bottom edge.
             pn.Alignment=PenAlignment.Inset
             e.Graphics.DrawRectangle(pn,new Rectangle(0,0,Me.Width,Me.Height))
+            pn.Dispose()
         Else
             ' Clearing to BackColor erases the frame drawn while the item was selected.
             e.Graphics.Clear(Me.BackColor)
