@@ -6,7 +6,6 @@ Friend Class TeikeiBunClass1
     Friend TeikeiMax As Long
     Friend FileName As String = ""
     Friend Sub Init(ByVal fname As String)
-        Dim st2 As String = String.Empty
         Dim cnt As Long = 0
         Dim sr As System.IO.StreamReader
         FileName = fname
@@ -44,16 +43,15 @@ Friend Class TeikeiBunClass1
         ' False overwrites the file. Empty text leaves an empty file.
         sw = New System.IO.StreamWriter(FileName, False, System.Text.Encoding.UTF8)
         For i As Long = 1 To TeikeiMax
-            sw.WriteLine((TeikeiString(CInt(i))))
+            sw.WriteLine(TeikeiString(CInt(i)))
         Next
         sw.Close()
     End Sub
     Private Function GetStringLineCount(ByVal tx As String) As Long
         Dim sr As New System.IO.StringReader(tx)
-        Dim st As String = ""
         Dim cnt As Long
         Do While sr.Peek >= 0
-            st = sr.ReadLine()
+            sr.ReadLine()
             cnt += 1
         Loop
         sr.Close()
@@ -61,11 +59,10 @@ Friend Class TeikeiBunClass1
     End Function
     Private Function GetFileLineCount(ByVal fname As String) As Long
         If System.IO.File.Exists(fname) Then
-            Dim st As String = ""
             Dim sr As New System.IO.StreamReader(fname, System.Text.Encoding.UTF8)
             Dim cnt As Long = 0
             Do While sr.Peek >= 0
-                st = sr.ReadLine
+                sr.ReadLine()
                 cnt += 1
             Loop
             sr.Close()
